@@ -1,0 +1,70 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class FormTests
+    Private ReadOnly Property Form1 As WindowsApplication1.Form1
+        Get
+            Return WindowsApplication1.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Private Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Path.Combine(folder, "sub"))
+        Return folder
+    End Function
+
+    Private Sub MakeFile(ByVal file As String, ByVal length As Integer, ByVal written As Date)
+        System.IO.File.WriteAllBytes(file, New Byte(length - 1) {})
+        System.IO.File.SetLastWriteTime(file, written)
+    End Sub
+
+    ''' <summary>Lists the folder through the List button and returns the rows as path -> {size, date}.</summary>
+    Private Function List(ByVal folder As String) As Dictionary(Of String, String())
+        Form1.Show()
+        Form1.TextBox1.Text = folder
+        Form1.Button2.PerformClick()
+        Dim rows As New Dictionary(Of String, String())
+        For Each row As Windows.Forms.ListViewItem In Form1.ListView1.Items
+            rows.Add(row.SubItems(0).Text, New String() {row.SubItems(1).Text, row.SubItems(2).Text})
+        Next
+        Return rows
+    End Function
+
+    Private Sub AssertRow(ByVal rows As Dictionary(Of String, String()), ByVal file As String, ByVal length As Long, ByVal written As Date)
+        Assert.Equal(length.ToString(), rows(file)(0))
+        Assert.Equal(CStr(written), rows(file)(1))
+    End Sub
+
+    <Fact>
+    Public Sub ListShowsEachFileWithItsSizeAndDate()
+        Dim folder As String = NewFolder()
+        Dim a As String = Path.Combine(folder, "a.txt"), b As String = Path.Combine(folder, "b.txt")
+        Dim c As String = Path.Combine(folder, "sub", "c.txt")
+        MakeFile(a, 10, #1/2/2020 3:04:05 AM#)
+        MakeFile(b, 200, #5/6/2021 7:08:09 PM#)
+        MakeFile(c, 3000, #10/11/2022 1:02:03 PM#)
+        Dim rows = List(folder)
+        Assert.Equal(3, rows.Count)
+        Assert.Equal(New String() {a, b, c}, Form1.ListView1.Items.Cast(Of Windows.Forms.ListViewItem).Select(Function(r) r.Text).OrderBy(Function(p) p).ToArray())
+        AssertRow(rows, a, 10, #1/2/2020 3:04:05 AM#)
+        AssertRow(rows, b, 200, #5/6/2021 7:08:09 PM#)
+        AssertRow(rows, c, 3000, #10/11/2022 1:02:03 PM#)
+    End Sub
+
+    <Fact>
+    Public Sub AboutBoxShowsAssemblyInfoAndOkClosesIt()
+        Form1.Show()
+        Form1.Button4.PerformClick()
+        Dim box = WindowsApplication1.My.MyProject.Forms.AboutBox1
+        Dim program = GetType(WindowsApplication1.Form1).Assembly
+        Dim title = CType(Attribute.GetCustomAttribute(program, GetType(Reflection.AssemblyTitleAttribute)), Reflection.AssemblyTitleAttribute).Title
+        Dim description = CType(Attribute.GetCustomAttribute(program, GetType(Reflection.AssemblyDescriptionAttribute)), Reflection.AssemblyDescriptionAttribute).Description
+        Assert.True(box.Visible)
+        Assert.Equal("About " & title, box.Text)
+        Assert.Equal("Version " & program.GetName().Version.ToString(), box.LabelVersion.Text)
+        Assert.NotEqual("", description)
+        Assert.Equal(description, box.TextBoxDescription.Text)
+        box.OKButton.PerformClick()
+        Assert.False(box.Visible)
+    End Sub
+End Class
