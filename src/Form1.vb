@@ -32,7 +32,7 @@ Public Class Form1
     ''' <summary>
     ''' Adds one row per path, with the size and date at the path's own index.
     ''' </summary>
-    Private Sub addrows(ByVal paths As List(Of String), ByVal sizes As List(Of Integer), ByVal dates As List(Of String))
+    Private Sub addrows(ByVal paths As List(Of String), ByVal sizes As List(Of Long), ByVal dates As List(Of String))
         Dim len As Integer
         For len = 0 To paths.Count - 1
             ListView1.Items.Add(New ListViewItem(New String() {paths.Item(len), sizes.Item(len), dates.Item(len)}))

@@ -52,6 +52,35 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub ListingASecondFolderShowsTheSizesAndDatesOfItsOwnFiles()
+        Dim first As String = NewFolder()
+        MakeFile(Path.Combine(first, "a.txt"), 1, #1/1/2001#)
+        MakeFile(Path.Combine(first, "b.txt"), 2, #2/2/2002#)
+        MakeFile(Path.Combine(first, "sub", "c.txt"), 3, #3/3/2003#)
+        List(first)
+        Dim second As String = NewFolder()
+        Dim d As String = Path.Combine(second, "d.txt"), e As String = Path.Combine(second, "sub", "e.txt")
+        MakeFile(d, 40, #4/4/2004 4:04:04 AM#)
+        MakeFile(e, 500, #5/5/2005 5:05:05 AM#)
+        Dim rows = List(second)
+        Assert.Equal(2, rows.Count)
+        AssertRow(rows, d, 40, #4/4/2004 4:04:04 AM#)
+        AssertRow(rows, e, 500, #5/5/2005 5:05:05 AM#)
+    End Sub
+
+    <Fact>
+    Public Sub ListShowsTheFullLengthOfAFileOver2GB()
+        Dim folder As String = NewFolder()
+        Dim big As String = Path.Combine(folder, "big.bin")
+        Using stream As New FileStream(big, FileMode.CreateNew)
+            stream.SetLength(3000000000L)
+        End Using
+        Dim rows = List(folder)
+        Directory.Delete(folder, True)
+        Assert.Equal("3000000000", rows(big)(0))
+    End Sub
+
+    <Fact>
     Public Sub AboutBoxShowsAssemblyInfoAndOkClosesIt()
         Form1.Show()
         Form1.Button4.PerformClick()
