@@ -96,4 +96,30 @@ Public Class FormTests
         box.OKButton.PerformClick()
         Assert.False(box.Visible)
     End Sub
+
+    <Fact>
+    Public Sub HelpButtonsHandTheirAddressesToTheBrowserAndCloseClosesTheWindow()
+        Dim root As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..")
+        Dim setup As New ProcessStartInfo("bash", Path.Combine(root, "stubs", "browser")) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim links As String = Process.Start(setup).StandardOutput.ReadToEnd().Trim()
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("PATH", links & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("BROWSER_LOG", log)
+        Form1.Show()
+        Form1.Button3.PerformClick()
+        Dim window = WindowsApplication1.My.MyProject.Forms.help
+        Dim buttons = {window.Button1, window.Button2, window.Button3}
+        Dim addresses = {"http://forum.vendor.example", "http://blog.vendor.example", "http://www.vendor.example/articles"}
+        For opened As Integer = 1 To 3
+            buttons(opened - 1).PerformClick()
+            Dim waited = Stopwatch.StartNew()
+            Do While File.ReadAllLines(log).Length < opened AndAlso waited.ElapsedMilliseconds < 10000
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.Equal(addresses.Take(opened), File.ReadAllLines(log))
+        Next
+        Assert.True(window.Visible)
+        window.Button4.PerformClick()
+        Assert.False(window.Visible)
+    End Sub
 End Class
