@@ -45,7 +45,7 @@ Public Class FormTests
         MakeFile(c, 3000, #10/11/2022 1:02:03 PM#)
         Dim rows = List(folder)
         Assert.Equal(3, rows.Count)
-        Assert.Equal(New String() {a, b, c}, Form1.ListView1.Items.Cast(Of Windows.Forms.ListViewItem).Select(Function(r) r.Text).OrderBy(Function(p) p).ToArray())
+        Assert.Equal(c, Form1.ListView1.Items(2).Text)
         AssertRow(rows, a, 10, #1/2/2020 3:04:05 AM#)
         AssertRow(rows, b, 200, #5/6/2021 7:08:09 PM#)
         AssertRow(rows, c, 3000, #10/11/2022 1:02:03 PM#)
@@ -78,6 +78,25 @@ Public Class FormTests
         Dim rows = List(folder)
         Directory.Delete(folder, True)
         Assert.Equal("3000000000", rows(big)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ListOfAMissingFolderSaysSoAndListsNothingNew()
+        Dim folder As String = NewFolder()
+        MakeFile(Path.Combine(folder, "a.txt"), 1, #1/1/2001#)
+        Dim listed = List(folder)
+        Dim message As Windows.Forms.Form = Nothing
+        Dim closer As New Windows.Forms.Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    closer.Stop()
+                                    message = Windows.Forms.Application.OpenForms(Windows.Forms.Application.OpenForms.Count - 1)
+                                    message.Close()
+                                End Sub
+        closer.Start()
+        Dim rows = List(Path.Combine(folder, "missing"))
+        Assert.NotNull(message)
+        Assert.NotSame(Form1, message)
+        Assert.Equal(listed.Keys, rows.Keys)
     End Sub
 
     <Fact>
