@@ -69,15 +69,18 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub ListShowsTheFullLengthOfAFileOver2GB()
+    Public Sub ListShowsTheFullLengthOfFilesOver2GBInTheFolderAndItsSubfolders()
         Dim folder As String = NewFolder()
-        Dim big As String = Path.Combine(folder, "big.bin")
-        Using stream As New FileStream(big, FileMode.CreateNew)
-            stream.SetLength(3000000000L)
-        End Using
+        Dim big As String = Path.Combine(folder, "big.bin"), subBig As String = Path.Combine(folder, "sub", "big.bin")
+        For Each file As String In {big, subBig}
+            Using stream As New FileStream(file, FileMode.CreateNew)
+                stream.SetLength(3000000000L)
+            End Using
+        Next
         Dim rows = List(folder)
         Directory.Delete(folder, True)
         Assert.Equal("3000000000", rows(big)(0))
+        Assert.Equal("3000000000", rows(subBig)(0))
     End Sub
 
     <Fact>
