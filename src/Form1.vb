@@ -33,9 +33,9 @@ Public Class Form1
     ''' Adds one row per path, with the size and date at the path's own index.
     ''' </summary>
     Private Sub addrows(ByVal paths As List(Of String), ByVal sizes As List(Of Long), ByVal dates As List(Of String))
-        Dim len As Integer
-        For len = 0 To paths.Count - 1
-            ListView1.Items.Add(New ListViewItem(New String() {paths.Item(len), sizes.Item(len), dates.Item(len)}))
+        Dim index As Integer
+        For index = 0 To paths.Count - 1
+            ListView1.Items.Add(New ListViewItem(New String() {paths.Item(index), sizes.Item(index), dates.Item(index)}))
         Next
     End Sub
 

@@ -8,31 +8,31 @@ Public Class listbuilder
     Public subfilemod_date As New List(Of String)
     Public Sub getfilesize()
         filesize.Clear()
-        Dim len As Integer
-        For len = 0 To Form1.filepathlist.Count - 1
-            filesize.Add(My.Computer.FileSystem.GetFileInfo(Form1.filepathlist.Item(len)).Length)
+        Dim index As Integer
+        For index = 0 To Form1.filepathlist.Count - 1
+            filesize.Add(My.Computer.FileSystem.GetFileInfo(Form1.filepathlist.Item(index)).Length)
         Next
     End Sub
     Public Sub getsubfilesize()
         subfilesize.Clear()
-        Dim len As Integer
-        For len = 0 To Form1.subfilepaths.Count - 1
-            subfilesize.Add(My.Computer.FileSystem.GetFileInfo(Form1.subfilepaths.Item(len)).Length)
+        Dim index As Integer
+        For index = 0 To Form1.subfilepaths.Count - 1
+            subfilesize.Add(My.Computer.FileSystem.GetFileInfo(Form1.subfilepaths.Item(index)).Length)
         Next
     End Sub
     Public Sub getfilemod_date()
         filemod_date.Clear()
-        Dim len As Integer
-        For len = 0 To Form1.filepathlist.Count - 1
+        Dim index As Integer
+        For index = 0 To Form1.filepathlist.Count - 1
             ' The DateTime is stored as text in the current culture's format.
-            filemod_date.Add(System.IO.File.GetLastWriteTime(Form1.filepathlist.Item(len)))
+            filemod_date.Add(System.IO.File.GetLastWriteTime(Form1.filepathlist.Item(index)))
         Next
     End Sub
     Public Sub getsubfilemod_date()
         subfilemod_date.Clear()
-        Dim len As Integer
-        For len = 0 To Form1.subfilepaths.Count - 1
-            subfilemod_date.Add(System.IO.File.GetLastWriteTime(Form1.subfilepaths.Item(len)))
+        Dim index As Integer
+        For index = 0 To Form1.subfilepaths.Count - 1
+            subfilemod_date.Add(System.IO.File.GetLastWriteTime(Form1.subfilepaths.Item(index)))
         Next
     End Sub
 End Class
